@@ -1,0 +1,7 @@
+Namespace RPMS
+
+    Partial Public Class Chiphi
+        Inherits System.Web.UI.Page
+
+    End Class
+End Namespace

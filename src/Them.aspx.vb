@@ -1,0 +1,13 @@
+Namespace RPMS
+
+    Partial Public Class Them
+        Inherits System.Web.UI.Page
+
+        Protected Sub LinkButton1_Click(sender As Object, e As EventArgs)
+        End Sub
+
+        Protected Sub DropDownList1_SelectedIndexChanged(sender As Object, e As EventArgs)
+        End Sub
+
+    End Class
+End Namespace

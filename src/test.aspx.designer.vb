@@ -1,0 +1,8 @@
+' Control fields of the page, one for each control that ASP.test_aspx (src/ASP) assigns.
+Namespace RPMS
+
+    Partial Public Class test
+
+        Protected WithEvents form1 As Global.System.Web.UI.HtmlControls.HtmlForm
+    End Class
+End Namespace
