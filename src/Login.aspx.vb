@@ -1,4 +1,6 @@
+Imports System.Configuration
 Imports System.IO
+Imports System.Net.Configuration
 Imports System.Net.Mail
 Imports System.Security.Cryptography
 
@@ -41,10 +43,13 @@ Namespace RPMS
                 Return
             End If
             Dim password = NewPassword()
+            Dim settings = CType(ConfigurationManager.GetSection("system.net/mailSettings/smtp"), SmtpSection)
             Using client As New SmtpClient()
-                ' A relative pickup folder in web.config is taken from the site's root.
-                If client.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory AndAlso Not Path.IsPathRooted(client.PickupDirectoryLocation) Then
-                    client.PickupDirectoryLocation = Server.MapPath("~/" & client.PickupDirectoryLocation)
+                ' Mono's SmtpClient does not take the delivery method from web.config. A relative
+                ' pickup folder is taken from the site's root.
+                client.DeliveryMethod = settings.DeliveryMethod
+                If settings.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory Then
+                    client.PickupDirectoryLocation = Path.Combine(Server.MapPath("~/"), settings.SpecifiedPickupDirectory.PickupDirectoryLocation)
                     Directory.CreateDirectory(client.PickupDirectoryLocation)
                 End If
                 Using message As New MailMessage()

@@ -20,7 +20,12 @@ Namespace RPMS
 
         ''' <summary>Shows a JavaScript alert, after a full or a partial postback alike.</summary>
         Public Sub Alert(page As Page, message As String)
-            ScriptManager.RegisterStartupScript(page, page.GetType(), "alert", "alert(" & HttpUtility.JavaScriptStringEncode(message, True) & ");", True)
+            Dim script = "alert(" & HttpUtility.JavaScriptStringEncode(message, True) & ");"
+            If ScriptManager.GetCurrent(page) Is Nothing Then
+                page.ClientScript.RegisterStartupScript(page.GetType(), "alert", script, True)
+            Else
+                ScriptManager.RegisterStartupScript(page, page.GetType(), "alert", script, True)
+            End If
         End Sub
     End Module
 End Namespace

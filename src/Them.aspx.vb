@@ -3,6 +3,10 @@ Namespace RPMS
     Partial Public Class Them
         Inherits System.Web.UI.Page
 
+        Protected Sub Page_Load(sender As Object, e As EventArgs) Handles Me.Load
+            RequireUser(Me, Labeluseran, Labeluseridan)
+        End Sub
+
         Protected Sub LinkButton1_Click(sender As Object, e As EventArgs)
         End Sub
 

@@ -3,6 +3,10 @@ Namespace RPMS
     Partial Public Class _Default
         Inherits System.Web.UI.Page
 
+        Protected Sub Page_Load(sender As Object, e As EventArgs) Handles Me.Load
+            RequireUser(Me, Labeluseran)
+        End Sub
+
         Protected Sub lnkAdd_Click(sender As Object, e As EventArgs)
         End Sub
 

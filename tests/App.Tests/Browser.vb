@@ -94,6 +94,11 @@ Public Class Browser
         Return If(found.Success, WebUtility.HtmlDecode(found.Groups(1).Value), Nothing)
     End Function
 
+    ''' <summary>The page's text, tags stripped.</summary>
+    Public Function Text() As String
+        Return WebUtility.HtmlDecode(Regex.Replace(Html, "<[^>]+>", ""))
+    End Function
+
     ''' <summary>The text of the element with this id, tags stripped.</summary>
     Public Function TextOf(id As String) As String
         Dim found = Regex.Match(Html, "<(\w+)[^>]*\sid=""" & Regex.Escape(id) & """[^>]*>(.*?)</\1>", RegexOptions.Singleline)
