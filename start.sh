@@ -31,6 +31,7 @@ http {
   uwsgi_temp_path $run/uwsgi;
   scgi_temp_path $run/scgi;
   client_max_body_size 10m;
+  charset utf-8;
   server {
     listen 127.0.0.1:$port;
     root $site;

@@ -83,8 +83,8 @@ Public Class AccountTests
     <Fact>
     Public Sub DashboardChartAndTilesLeadToEveryPage()
         Dim browser = site.SignedIn()
-        Assert.Contains("Doanh thu: 0", browser.Text())
-        Assert.Contains("Chi phí: 0", browser.Text())
+        Assert.Contains("Doanh thu : 0", browser.Text())
+        Assert.Contains("Chi phí : 0", browser.Text())
         For Each tile In {("ImageButton1", "/doanhthu.aspx"), ("ImageButton2", "/Chiphi.aspx"), ("ImageButton3", "/Thongso.aspx"), ("ImageButton4", "/caidat.aspx")}
             Assert.EndsWith(tile.Item2, browser.Open("/Home.aspx").ClickImage(tile.Item1).Path)
         Next

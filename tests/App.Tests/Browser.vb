@@ -94,9 +94,9 @@ Public Class Browser
         Return If(found.Success, WebUtility.HtmlDecode(found.Groups(1).Value), Nothing)
     End Function
 
-    ''' <summary>The page's text, tags stripped.</summary>
+    ''' <summary>The page's text: tags stripped, white space folded.</summary>
     Public Function Text() As String
-        Return WebUtility.HtmlDecode(Regex.Replace(Html, "<[^>]+>", ""))
+        Return Regex.Replace(WebUtility.HtmlDecode(Regex.Replace(Html, "<[^>]+>", " ")), "\s+", " ")
     End Function
 
     ''' <summary>The text of the element with this id, tags stripped.</summary>
