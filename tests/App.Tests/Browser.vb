@@ -76,8 +76,11 @@ Public Class Browser
         Return values
     End Function
 
-    Public Function Post(values As Dictionary(Of String, String), Optional content As HttpContent = Nothing) As Browser
-        Return Send(New HttpRequestMessage(HttpMethod.Post, Path) With {.Content = If(content, New FormUrlEncodedContent(values))})
+    ''' <summary>Posts the form; async, as the UpdatePanel's script does (the answer is its delta).</summary>
+    Public Function Post(values As Dictionary(Of String, String), Optional content As HttpContent = Nothing, Optional async As Boolean = False) As Browser
+        Dim request As New HttpRequestMessage(HttpMethod.Post, Path) With {.Content = If(content, New FormUrlEncodedContent(values))}
+        If async Then request.Headers.Add("X-MicrosoftAjax", "Delta=true")
+        Return Send(request)
     End Function
 
     Private Function Send(request As HttpRequestMessage) As Browser
