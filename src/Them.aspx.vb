@@ -1,5 +1,4 @@
 Imports System.Globalization
-Imports System.Web.UI
 Imports System.Web.UI.WebControls
 
 Namespace RPMS
@@ -9,6 +8,8 @@ Namespace RPMS
 
         ''' <summary>The boxes of a row: old and new electricity, old and new water, other charges.</summary>
         Private Shared ReadOnly Boxes As String() = {"sodiencutxt", "sodienmoitxt", "sonuoccutxt", "sonuocmoitxt", "sotienpstxt"}
+        ''' <summary>The room, month and year of a row.</summary>
+        Private Shared ReadOnly Lists As String() = {"DropDownList1", "DropDownListthang", "DropDownListnam"}
         Private userId As Long
         Private rooms As DataTable
 
@@ -16,19 +17,11 @@ Namespace RPMS
             userId = RequireUser(Me, Labeluseran, Labeluseridan)
             rooms = Db.Query("SELECT ID, Phong, Toanha, Giathue, Soluong, NgayTT, Dgiadien, Dgianuoc, phuongthuc FROM Rooms WHERE UserID = @p0 ORDER BY ID", userId)
             If Not IsPostBack Then
-                Dim table = NewTable()
+                Dim table = GridRows.NewTable(Lists, Boxes)
                 AddRow(table)
-                ShowRows(table)
+                GridRows.Show(GridView1, table)
             End If
         End Sub
-
-        Private Function NewTable() As DataTable
-            Dim table As New DataTable()
-            For Each name In {"ID", "Room", "Thang", "Nam"}.Concat(Boxes)
-                table.Columns.Add(name)
-            Next
-            Return table
-        End Function
 
         ''' <summary>A new row: the first room with its latest readings, this month and year.</summary>
         Private Sub AddRow(table As DataTable)
@@ -47,46 +40,14 @@ Namespace RPMS
             Return rooms.Rows.Cast(Of DataRow)().FirstOrDefault(Function(r) CStr(r("ID")) = roomId)
         End Function
 
-        ''' <summary>What the grid's rows hold now, typed or chosen.</summary>
-        Private Function ReadRows() As DataTable
-            Dim table = NewTable()
-            For Each row As GridViewRow In GridView1.Rows
-                Dim values As New List(Of Object) From {row.RowIndex + 1}
-                For Each list In {"DropDownList1", "DropDownListthang", "DropDownListnam"}
-                    values.Add(CType(row.FindControl(list), DropDownList).SelectedValue)
-                Next
-                values.AddRange(Boxes.Select(Function(box) CType(row.FindControl(box), TextBox).Text.Trim()))
-                table.Rows.Add(values.ToArray())
-            Next
-            Return table
-        End Function
-
-        Private Sub ShowRows(table As DataTable)
-            For i = 0 To table.Rows.Count - 1
-                table.Rows(i)("ID") = i + 1
-            Next
-            GridView1.DataSource = table
-            GridView1.DataBind()
-        End Sub
-
         Protected Sub GridView1_RowDataBound(sender As Object, e As GridViewRowEventArgs) Handles GridView1.RowDataBound
             If e.Row.RowType <> DataControlRowType.DataRow Then Return
-            Dim data = CType(e.Row.DataItem, DataRowView)
             Dim roomList = CType(e.Row.FindControl("DropDownList1"), DropDownList)
             roomList.DataSource = rooms
             roomList.DataTextField = "Phong"
             roomList.DataValueField = "ID"
             roomList.DataBind()
-            If FindRoom(CStr(data("Room"))) IsNot Nothing Then roomList.SelectedValue = CStr(data("Room"))
-            CType(e.Row.FindControl("DropDownListthang"), DropDownList).SelectedValue = CStr(data("Thang"))
-            Dim yearList = CType(e.Row.FindControl("DropDownListnam"), DropDownList)
-            For y = Date.Today.Year - 1 To Date.Today.Year + 1
-                yearList.Items.Add(y.ToString())
-            Next
-            yearList.SelectedValue = CStr(data("Nam"))
-            For Each box In Boxes
-                CType(e.Row.FindControl(box), TextBox).Text = CStr(data(box))
-            Next
+            GridRows.Restore(e.Row, "DropDownListnam", Lists, Boxes)
             ShowRoom(e.Row, roomList.SelectedValue)
         End Sub
 
@@ -113,20 +74,20 @@ Namespace RPMS
         End Sub
 
         Protected Sub LinkButton1_Click(sender As Object, e As EventArgs)
-            Dim table = ReadRows()
+            Dim table = GridRows.Read(GridView1, Lists, Boxes)
             AddRow(table)
-            ShowRows(table)
+            GridRows.Show(GridView1, table)
         End Sub
 
         Protected Sub GridView1_RowDeleting(sender As Object, e As GridViewDeleteEventArgs) Handles GridView1.RowDeleting
-            Dim table = ReadRows()
+            Dim table = GridRows.Read(GridView1, Lists, Boxes)
             table.Rows.RemoveAt(e.RowIndex)
-            ShowRows(table)
+            GridRows.Show(GridView1, table)
         End Sub
 
         ''' <summary>Saves every row, unpaid, with its amounts; nothing when one row is wrong.</summary>
         Protected Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-            Dim table = ReadRows()
+            Dim table = GridRows.Read(GridView1, Lists, Boxes)
             Dim readings As New List(Of Long())
             For Each row As DataRow In table.Rows
                 Dim values(Boxes.Length - 1) As Long
@@ -140,7 +101,7 @@ Namespace RPMS
                     Alert(Me, $"Dòng {row("ID")}: số mới không được nhỏ hơn số cũ.")
                     Return
                 End If
-                If FindRoom(CStr(row("Room"))) Is Nothing Then
+                If FindRoom(CStr(row("DropDownList1"))) Is Nothing Then
                     Alert(Me, $"Dòng {row("ID")}: vui lòng chọn phòng.")
                     Return
                 End If
@@ -148,14 +109,14 @@ Namespace RPMS
             Next
             For i = 0 To table.Rows.Count - 1
                 Dim row = table.Rows(i)
-                Dim room = FindRoom(CStr(row("Room")))
+                Dim room = FindRoom(CStr(row("DropDownList1")))
                 Dim values = readings(i)
                 Dim rent = CLng(room("Giathue"))
                 Dim electricity = (values(1) - values(0)) * CLng(room("Dgiadien"))
                 Dim water = If(CLng(room("phuongthuc")) = 1, CLng(room("Soluong")), values(3) - values(2)) * CLng(room("Dgianuoc"))
                 Db.Execute("INSERT INTO Revenue (RoomID, Phong, Thang, Nam, DienCu, DienMoi, NuocCu, NuocMoi, TienKhac, Dgiadien, Dgianuoc, Soluong, phuongthuc, TienThue, TienDien, TienNuoc, TongTien, DaThanhToan, UserID) " &
                            "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14, @p15, @p16, 0, @p17)",
-                           room("ID"), room("Phong"), row("Thang"), row("Nam"), values(0), values(1), values(2), values(3), values(4), room("Dgiadien"), room("Dgianuoc"),
+                           room("ID"), room("Phong"), row("DropDownListthang"), row("DropDownListnam"), values(0), values(1), values(2), values(3), values(4), room("Dgiadien"), room("Dgianuoc"),
                            room("Soluong"), room("phuongthuc"), rent, electricity, water, rent + electricity + water + values(4), userId)
             Next
             Response.Redirect("~/doanhthu.aspx", False)
