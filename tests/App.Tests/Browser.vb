@@ -45,6 +45,18 @@ Public Class Browser
         Return Post(values)
     End Function
 
+    ''' <summary>Raises a postback event with a file chosen in a file input (a multipart post).</summary>
+    Public Function PostBackWithFile(target As String, fileInput As String, fileName As String, bytes As Byte(), Optional fields As IDictionary(Of String, String) = Nothing) As Browser
+        Dim content As New MultipartFormDataContent()
+        Dim values = Merge(fields)
+        values("__EVENTTARGET") = target
+        For Each pair In values
+            content.Add(New StringContent(pair.Value), pair.Key)
+        Next
+        content.Add(New ByteArrayContent(bytes), fileInput, fileName)
+        Return Post(Nothing, content)
+    End Function
+
     ''' <summary>The form's fields as the page stands, with the given values on top.</summary>
     Public Function FormFields() As Dictionary(Of String, String)
         Dim values As New Dictionary(Of String, String)
