@@ -1,3 +1,4 @@
+Imports System.Globalization
 Imports System.Web.UI.WebControls
 
 Namespace RPMS
@@ -24,6 +25,15 @@ Namespace RPMS
                 table.Rows.Add(values.ToArray())
             Next
             Return table
+        End Function
+
+        ''' <summary>The row's boxes as whole numbers, or Nothing when one is not such a number.</summary>
+        Public Function Numbers(row As DataRow, boxes As String()) As Long()
+            Dim values(boxes.Length - 1) As Long
+            For i = 0 To boxes.Length - 1
+                If Not Long.TryParse(CStr(row(boxes(i))), NumberStyles.None, CultureInfo.InvariantCulture, values(i)) Then Return Nothing
+            Next
+            Return values
         End Function
 
         Public Sub Show(grid As GridView, table As DataTable)

@@ -1,4 +1,3 @@
-Imports System.Globalization
 Imports System.Web.UI.WebControls
 
 Namespace RPMS
@@ -90,13 +89,11 @@ Namespace RPMS
             Dim table = GridRows.Read(GridView1, Lists, Boxes)
             Dim readings As New List(Of Long())
             For Each row As DataRow In table.Rows
-                Dim values(Boxes.Length - 1) As Long
-                For i = 0 To Boxes.Length - 1
-                    If Not Long.TryParse(CStr(row(Boxes(i))), NumberStyles.None, CultureInfo.InvariantCulture, values(i)) Then
-                        Alert(Me, $"Dòng {row("ID")}: số điện, số nước và tiền khác phải là số.")
-                        Return
-                    End If
-                Next
+                Dim values = GridRows.Numbers(row, Boxes)
+                If values Is Nothing Then
+                    Alert(Me, $"Dòng {row("ID")}: số điện, số nước và tiền khác phải là số.")
+                    Return
+                End If
                 If values(1) < values(0) OrElse values(3) < values(2) Then
                     Alert(Me, $"Dòng {row("ID")}: số mới không được nhỏ hơn số cũ.")
                     Return

@@ -1,4 +1,3 @@
-Imports System.Globalization
 Imports System.Web.UI.WebControls
 
 Namespace RPMS
@@ -46,13 +45,11 @@ Namespace RPMS
             Dim table = GridRows.Read(GridView1, Lists, Boxes)
             Dim amounts As New List(Of Long())
             For Each row As DataRow In table.Rows
-                Dim values(Boxes.Length - 1) As Long
-                For i = 0 To Boxes.Length - 1
-                    If Not Long.TryParse(CStr(row(Boxes(i))), NumberStyles.None, CultureInfo.InvariantCulture, values(i)) Then
-                        Alert(Me, $"Dòng {row("ID")}: các khoản chi phí phải là số.")
-                        Return
-                    End If
-                Next
+                Dim values = GridRows.Numbers(row, Boxes)
+                If values Is Nothing Then
+                    Alert(Me, $"Dòng {row("ID")}: các khoản chi phí phải là số.")
+                    Return
+                End If
                 amounts.Add(values)
             Next
             For i = 0 To table.Rows.Count - 1
