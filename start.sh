@@ -2,12 +2,12 @@
 # Builds the site when its sources are newer than src/bin/App.dll, then serves it at
 # http://127.0.0.1:$RPMS_PORT/ (default 8080): fastcgi-mono-server4 runs the site and nginx
 # passes it the requests. Runs in the foreground until Ctrl-C. nginx's and Mono's temporary
-# files, pid and logs go to .run/ beside this script, so no root is needed.
+# files, pid and logs go to .run/<port>/ beside this script, so no root is needed.
 set -euo pipefail
 root="$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)"
 site="$root/src"
 port="${RPMS_PORT:-8080}"
-run="$root/.run"
+run="$root/.run/$port"
 
 dll="$site/bin/App.dll"
 if [ ! -f "$dll" ] || [ -n "$(find "$site" "$root/stubs" "$root/tools" \( -name bin -o -name obj \) -prune -o \
