@@ -14,7 +14,7 @@ Namespace RPMS
         Public Function Open() As SqliteConnection
             Dim dataDirectory = CStr(AppDomain.CurrentDomain.GetData("DataDirectory"))
             Dim connectionString = ConfigurationManager.ConnectionStrings("RPMS").ConnectionString
-            Dim file = connectionString.Substring(connectionString.IndexOf("=") + 1).Split(";"c)(0).Replace("|DataDirectory|", dataDirectory & Path.DirectorySeparatorChar)
+            Dim file = New SqliteConnectionStringBuilder(connectionString).DataSource.Replace("|DataDirectory|", dataDirectory & Path.DirectorySeparatorChar)
             Dim connection As New SqliteConnection(connectionString)
             SyncLock CreateLock
                 Dim isNew = Not IO.File.Exists(file)

@@ -5,7 +5,7 @@
 Imports System.IO
 Imports System.Text
 
-Module Program
+Public Module Program
     Function Main(args As String()) As Integer
         If args.Length <> 2 Then
             Console.Error.WriteLine("usage: MakeRes <StringResource.txt> <out.res>")
@@ -31,7 +31,10 @@ Module Program
         Dim ranges As New List(Of Range)
         Dim current As Range = Nothing
         Dim body As New StringBuilder()
-        Dim lines = text.Replace(vbCrLf, vbLf).Split(ChrW(10))
+        text = text.Replace(vbCrLf, vbLf)
+        ' The file's last newline ends its last line, as the newline before a marker does.
+        If text.EndsWith(vbLf) Then text = text.Substring(0, text.Length - 1)
+        Dim lines = text.Split(ChrW(10))
         For i = 0 To lines.Length
             Dim isMarker = i < lines.Length AndAlso lines(i).StartsWith("#@range ")
             If i = lines.Length OrElse isMarker Then
