@@ -51,14 +51,14 @@ Public Class RoomTests
     Public Sub EditUpdatesThePricesAndCancelLeavesThemAlone()
         Dim browser = site.SignedIn()
         AddRoom(browser, "P201")
-        Dim card = browser.Click(Field(browser, "EditButton"))
+        Dim card = browser.Click(RevenueTests.Field(browser, "EditButton"))
         Assert.Contains("Chỉnh sửa phòng", card.Html)
         Assert.Contains("readonly", Text.RegularExpressions.Regex.Match(card.Html, "<input[^>]*PhongTextBox[^>]*>").Value)
 
-        browser.Click(Field(browser, "UpdateButton"), New Dictionary(Of String, String) From {
-            {Field(browser, "GiathueTextBox"), "6000000"}, {Field(browser, "DgiadienTextBox"), "4000"}, {Field(browser, "SoluongTextBox"), "3"},
-            {Field(browser, "DgianuocTextBox"), "15000"}, {Field(browser, "DgianuocUnitDropDown"), "1"}, {Field(browser, "NgayTTTextBox"), "10"},
-            {Field(browser, "PhongTextBox"), "X"}})
+        browser.Click(RevenueTests.Field(browser, "UpdateButton"), New Dictionary(Of String, String) From {
+            {RevenueTests.Field(browser, "GiathueTextBox"), "6000000"}, {RevenueTests.Field(browser, "DgiadienTextBox"), "4000"}, {RevenueTests.Field(browser, "SoluongTextBox"), "3"},
+            {RevenueTests.Field(browser, "DgianuocTextBox"), "15000"}, {RevenueTests.Field(browser, "DgianuocUnitDropDown"), "1"}, {RevenueTests.Field(browser, "NgayTTTextBox"), "10"},
+            {RevenueTests.Field(browser, "PhongTextBox"), "X"}})
         Assert.DoesNotContain("Chỉnh sửa phòng", browser.Html)
         Assert.Equal(1, Cards(browser))
         Assert.Contains("Phòng P201", browser.Text())
@@ -68,8 +68,8 @@ Public Class RoomTests
         Assert.Contains("Đơn giá nước: 15,000 đồng/người", browser.Text())
         Assert.Contains("Ngày Thanh toán: 10", browser.Text())
 
-        browser.Click(Field(browser, "EditButton"))
-        browser.Click(Field(browser, "CancelButton"), New Dictionary(Of String, String) From {{Field(browser, "GiathueTextBox"), "1"}})
+        browser.Click(RevenueTests.Field(browser, "EditButton"))
+        browser.Click(RevenueTests.Field(browser, "CancelButton"), New Dictionary(Of String, String) From {{RevenueTests.Field(browser, "GiathueTextBox"), "1"}})
         Assert.DoesNotContain("Chỉnh sửa phòng", browser.Html)
         Assert.Contains("Giá thuê: 6,000,000 đồng", browser.Open("/Thongso.aspx").Text())
     End Sub
@@ -89,9 +89,4 @@ Public Class RoomTests
     Public Sub HomeLinkGoesHome()
         Assert.EndsWith("/Home.aspx", site.SignedIn().Open("/Thongso.aspx").PostBack("LinkButton1").Path)
     End Sub
-
-    ''' <summary>The full name of the first field whose name ends so (ListView's naming containers).</summary>
-    Private Shared Function Field(browser As Browser, ending As String) As String
-        Return Text.RegularExpressions.Regex.Match(browser.Html, "name=""([^""]*\$" & ending & ")""").Groups(1).Value
-    End Function
 End Class
