@@ -55,7 +55,6 @@ Namespace RPMS
         Protected Sub ButtonSave_Click(sender As Object, e As EventArgs) Handles ButtonSave.Click
             Db.Execute("UPDATE Users SET BankAccount = @p0, BankName = @p1, AccountHolder = @p2, QrImage = @p3 WHERE ID = @p4",
                        TextBox1.Text.Trim(), TextBox2.Text.Trim(), TextBox3.Text.Trim(), Label1.Text, userId)
-            Image1.ImageUrl = Label1.Text
             ButtonSave.Visible = False
             Alert(Me, "Đã lưu thay đổi.")
         End Sub
