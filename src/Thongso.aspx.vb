@@ -85,13 +85,6 @@ Namespace RPMS
                     values(entry.Key) = entry.Value
                 Next
             End If
-            ' Without a data source control, Mono's ListView leaves NewValues empty: they come from
-            ' the edit template's two-way bindings.
-            If values.Count = 0 Then
-                For Each entry As DictionaryEntry In CType(ListView1.EditItemTemplate, IBindableTemplate).ExtractValues(ListView1.EditItem)
-                    values(entry.Key) = entry.Value
-                Next
-            End If
             Db.Execute("UPDATE Rooms SET Giathue = @p0, Dgiadien = @p1, Soluong = @p2, Dgianuoc = @p3, phuongthuc = @p4, NgayTT = @p5 WHERE ID = @p6 AND UserID = @p7",
                        Digits(values("Giathue")), Digits(values("Dgiadien")), Digits(values("Soluong")), Digits(values("Dgianuoc")), values("phuongthuc"), Digits(values("NgayTT")),
                        ListView1.DataKeys(e.ItemIndex).Value, userId)
