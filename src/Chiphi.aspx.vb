@@ -21,6 +21,7 @@ Namespace RPMS
 
         Protected Sub GridView1_RowDataBound(sender As Object, e As GridViewRowEventArgs) Handles GridView1.RowDataBound
             If e.Row.RowType = DataControlRowType.DataRow Then
+                e.Row.Attributes("onclick") = "SelectRow(this)"
                 For i = 4 To e.Row.Cells.Count - 1
                     e.Row.Cells(i).Text = String.Format("{0:N0}", CLng(e.Row.Cells(i).Text))
                 Next

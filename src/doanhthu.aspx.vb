@@ -22,6 +22,7 @@ Namespace RPMS
         Protected Sub GridView1_RowDataBound(sender As Object, e As GridViewRowEventArgs) Handles GridView1.RowDataBound
             If e.Row.RowType = DataControlRowType.DataRow Then
                 e.Row.Cells(5).Text = String.Format("{0:N0}", CType(e.Row.DataItem, DataRowView)("Tổng tiền"))
+                e.Row.Attributes("onclick") = "SelectRow(this)"
             End If
         End Sub
 

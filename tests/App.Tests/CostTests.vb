@@ -41,6 +41,7 @@ Public Class CostTests
         SaveCosts(browser, {"1", "100000", "50000", "20000", "200000", "0"}, {"2", "1", "2", "3", "4", "5"})
         Assert.EndsWith("/Chiphi.aspx", browser.Path)
         Assert.Matches("2 \d+ 1 2 3 4 5 15 .* 1 \d+ 100,000 50,000 20,000 200,000 0 370,000", browser.Text())
+        Assert.Equal(2, Regex.Matches(browser.Html, "<tr[^>]*onclick=""SelectRow\(this\)""").Count)
         Assert.Contains("Chi phí : 370,015", browser.Open("/Home.aspx").Text())
         Assert.DoesNotContain("370,000", site.SignedIn().Open("/Chiphi.aspx").Html)
     End Sub

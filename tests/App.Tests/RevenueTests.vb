@@ -131,6 +131,7 @@ Public Class RevenueTests
         browser.Click("Button1", New Dictionary(Of String, String) From {{Field(browser, "DropDownListthang", 10), "1"}})
         Assert.Equal(10, Regex.Matches(browser.Html, "Select\$\d").Count)
         Assert.Equal(1, Regex.Matches(browser.PostBack("GridView1", "Page$2").Html, "Select\$\d").Count)
+        Assert.Equal(1, Regex.Matches(browser.Html, "<tr[^>]*onclick=""SelectRow\(this\)""").Count)
         Assert.Matches("P1 1 ", browser.Text())
     End Sub
 
