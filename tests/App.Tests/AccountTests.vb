@@ -63,7 +63,11 @@ Public Class AccountTests
 
         Dim browser = New Browser(site.BaseUrl).Open("/Login.aspx").PostBack("LinkButton2", fields:=New Dictionary(Of String, String) From {{"TextBox3", name}})
         Assert.Equal("Mật khẩu mới đã được gửi tới email của bạn.", browser.TextOf("Label1"))
-        Dim mail = File.ReadAllText(Directory.GetFiles(mailDir).Except(before).Single())
+        Dim mailFile = Directory.GetFiles(mailDir).Except(before).Single()
+        Dim mail = File.ReadAllText(mailFile)
+        For Each served In {"/App_Data/mail/" & Path.GetFileName(mailFile), "/App_Data/rpms.db"}
+            Assert.Equal(Net.HttpStatusCode.NotFound, New Browser(site.BaseUrl).Open(served).Status)
+        Next
         Assert.Contains(name & "@example.com", mail)
         Dim body = Text.Encoding.UTF8.GetString(Convert.FromBase64String(mail.Substring(mail.IndexOf(vbCrLf & vbCrLf)).Trim()))
         Dim password = Text.RegularExpressions.Regex.Match(body, "là: (\w+)").Groups(1).Value
