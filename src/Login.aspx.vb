@@ -53,7 +53,12 @@ Namespace RPMS
                     Directory.CreateDirectory(client.PickupDirectoryLocation)
                 End If
                 Using message As New MailMessage()
-                    message.To.Add(email)
+                    Try
+                        message.To.Add(email)
+                    Catch ex As FormatException
+                        ShowMessage("Email của tài khoản này không hợp lệ.")
+                        Return
+                    End Try
                     message.Subject = "RPMS - Mật khẩu mới"
                     message.Body = "Mật khẩu mới của tài khoản " & name & " là: " & password
                     client.Send(message)

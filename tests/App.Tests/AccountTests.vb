@@ -78,10 +78,16 @@ Public Class AccountTests
     End Sub
 
     <Fact>
-    Public Sub ForgotPasswordForAnUnknownOrEmptyNameChangesNothing()
+    Public Sub ForgotPasswordForAnUnknownOrEmptyNameOrAMistypedEmailChangesNothing()
         Dim browser = New Browser(site.BaseUrl).Open("/Login.aspx")
         Assert.Equal("Tên đăng nhập không tồn tại.", browser.PostBack("LinkButton2", fields:=New Dictionary(Of String, String) From {{"TextBox3", "nobody"}}).TextOf("Label1"))
         Assert.Equal("Vui lòng nhập tên đăng nhập để lấy lại mật khẩu.", browser.PostBack("LinkButton2", fields:=New Dictionary(Of String, String) From {{"TextBox3", ""}}).TextOf("Label1"))
+
+        Dim name = site.NewUserName()
+        Dim registered = New Browser(site.BaseUrl).Open("/dangky.aspx").Click("Button1", New Dictionary(Of String, String) From {{"TextBox1", name}, {"TextBox2", "pw"}, {"TextBox3", "at example.com"}})
+        Assert.EndsWith("/Login.aspx", registered.Path)
+        Assert.Equal("Email của tài khoản này không hợp lệ.", browser.PostBack("LinkButton2", fields:=New Dictionary(Of String, String) From {{"TextBox3", name}}).TextOf("Label1"))
+        Assert.EndsWith("/Home.aspx", SignIn(name, "pw").Path)
     End Sub
 
     <Fact>
