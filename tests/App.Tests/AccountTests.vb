@@ -13,9 +13,9 @@ Public Class AccountTests
         Return New Browser(site.BaseUrl).Open("/Login.aspx").Click("Button1", New Dictionary(Of String, String) From {{"TextBox3", name}, {"TextBox2", password}})
     End Function
 
-    Private Function Register(name As String, password As String) As Browser
+    Private Function Register(name As String, password As String, Optional email As String = Nothing) As Browser
         Return New Browser(site.BaseUrl).Open("/dangky.aspx").Click("Button1", New Dictionary(Of String, String) From {
-            {"TextBox1", name}, {"TextBox2", password}, {"TextBox3", name & "@example.com"}, {"TextBox4", "0900000000"}})
+            {"TextBox1", name}, {"TextBox2", password}, {"TextBox3", If(email, name & "@example.com")}, {"TextBox4", "0900000000"}})
     End Function
 
     <Fact>
@@ -84,8 +84,7 @@ Public Class AccountTests
         Assert.Equal("Vui lòng nhập tên đăng nhập để lấy lại mật khẩu.", browser.PostBack("LinkButton2", fields:=New Dictionary(Of String, String) From {{"TextBox3", ""}}).TextOf("Label1"))
 
         Dim name = site.NewUserName()
-        Dim registered = New Browser(site.BaseUrl).Open("/dangky.aspx").Click("Button1", New Dictionary(Of String, String) From {{"TextBox1", name}, {"TextBox2", "pw"}, {"TextBox3", "at example.com"}})
-        Assert.EndsWith("/Login.aspx", registered.Path)
+        Assert.EndsWith("/Login.aspx", Register(name, "pw", "at example.com").Path)
         Assert.Equal("Email của tài khoản này không hợp lệ.", browser.PostBack("LinkButton2", fields:=New Dictionary(Of String, String) From {{"TextBox3", name}}).TextOf("Label1"))
         Assert.EndsWith("/Home.aspx", SignIn(name, "pw").Path)
     End Sub
