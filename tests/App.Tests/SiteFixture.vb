@@ -44,8 +44,8 @@ Public Class SiteFixture
             .RedirectStandardOutput = True, .RedirectStandardError = True}
         start.Environment("RPMS_PORT") = port.ToString()
         server = Process.Start(start)
-        AddHandler server.OutputDataReceived, Sub(s, e) SyncLockAppend(e.Data)
-        AddHandler server.ErrorDataReceived, Sub(s, e) SyncLockAppend(e.Data)
+        AddHandler server.OutputDataReceived, Sub(s, e) AppendToLog(e.Data)
+        AddHandler server.ErrorDataReceived, Sub(s, e) AppendToLog(e.Data)
         server.BeginOutputReadLine()
         server.BeginErrorReadLine()
 
@@ -63,7 +63,7 @@ Public Class SiteFixture
         End Using
     End Sub
 
-    Private Sub SyncLockAppend(line As String)
+    Private Sub AppendToLog(line As String)
         SyncLock log
             log.AppendLine(line)
         End SyncLock
