@@ -9,15 +9,6 @@ Public Class AccountTests
         Me.site = site
     End Sub
 
-    Private Function SignIn(name As String, password As String) As Browser
-        Return New Browser(site.BaseUrl).Open("/Login.aspx").Click("Button1", New Dictionary(Of String, String) From {{"TextBox3", name}, {"TextBox2", password}})
-    End Function
-
-    Private Function Register(name As String, password As String, Optional email As String = Nothing) As Browser
-        Return New Browser(site.BaseUrl).Open("/dangky.aspx").Click("Button1", New Dictionary(Of String, String) From {
-            {"TextBox1", name}, {"TextBox2", password}, {"TextBox3", If(email, name & "@example.com")}, {"TextBox4", "0900000000"}})
-    End Function
-
     <Fact>
     Public Sub RegisterThenSignInShowsTheUserOnHome()
         Dim browser = site.SignedIn()
@@ -26,26 +17,26 @@ Public Class AccountTests
 
     <Fact>
     Public Sub RegisterRefusesAnEmptyOrTakenUserName()
-        Dim empty = Register("", "pw")
+        Dim empty = site.Register("", "pw")
         Assert.EndsWith("/dangky.aspx", empty.Path)
         Assert.Contains("alert(""Vui lòng nhập tên đăng nhập và mật khẩu."")", empty.Html)
 
         Dim name = site.NewUserName()
-        Assert.EndsWith("/Login.aspx", Register(name, "first").Path)
-        Dim taken = Register(name, "second")
+        Assert.EndsWith("/Login.aspx", site.Register(name, "first").Path)
+        Dim taken = site.Register(name, "second")
         Assert.EndsWith("/dangky.aspx", taken.Path)
         Assert.Contains("Tên đăng nhập đã tồn tại.", taken.Html)
-        Assert.EndsWith("/Home.aspx", SignIn(name, "first").Path)
-        Assert.EndsWith("/Login.aspx", SignIn(name, "second").Path)
+        Assert.EndsWith("/Home.aspx", site.SignIn(name, "first").Path)
+        Assert.EndsWith("/Login.aspx", site.SignIn(name, "second").Path)
     End Sub
 
     <Fact>
     Public Sub SignInRefusesEmptyBoxesAndAWrongPassword()
         Dim browser = site.SignedIn()
-        Dim wrong = SignIn(browser.UserName, "wrong")
+        Dim wrong = site.SignIn(browser.UserName, "wrong")
         Assert.EndsWith("/Login.aspx", wrong.Path)
         Assert.Equal("Tên đăng nhập hoặc mật khẩu không đúng.", wrong.TextOf("Label1"))
-        Assert.Equal("Vui lòng nhập tên đăng nhập và mật khẩu.", SignIn(browser.UserName, "").TextOf("Label1"))
+        Assert.Equal("Vui lòng nhập tên đăng nhập và mật khẩu.", site.SignIn(browser.UserName, "").TextOf("Label1"))
     End Sub
 
     <Fact>
@@ -73,8 +64,8 @@ Public Class AccountTests
         Dim password = Text.RegularExpressions.Regex.Match(body, "là: (\w+)").Groups(1).Value
         Assert.Equal(8, password.Length)
 
-        Assert.EndsWith("/Login.aspx", SignIn(name, "old123").Path)
-        Assert.EndsWith("/Home.aspx", SignIn(name, password).Path)
+        Assert.EndsWith("/Login.aspx", site.SignIn(name, "old123").Path)
+        Assert.EndsWith("/Home.aspx", site.SignIn(name, password).Path)
     End Sub
 
     <Fact>
@@ -84,9 +75,9 @@ Public Class AccountTests
         Assert.Equal("Vui lòng nhập tên đăng nhập để lấy lại mật khẩu.", browser.PostBack("LinkButton2", fields:=New Dictionary(Of String, String) From {{"TextBox3", ""}}).TextOf("Label1"))
 
         Dim name = site.NewUserName()
-        Assert.EndsWith("/Login.aspx", Register(name, "pw", "at example.com").Path)
+        Assert.EndsWith("/Login.aspx", site.Register(name, "pw", "at example.com").Path)
         Assert.Equal("Email của tài khoản này không hợp lệ.", browser.PostBack("LinkButton2", fields:=New Dictionary(Of String, String) From {{"TextBox3", name}}).TextOf("Label1"))
-        Assert.EndsWith("/Home.aspx", SignIn(name, "pw").Path)
+        Assert.EndsWith("/Home.aspx", site.SignIn(name, "pw").Path)
     End Sub
 
     <Fact>

@@ -96,7 +96,7 @@ Public Class RevenueTests
         Dim delta = browser.Post(fields, async:=True).Html
         Assert.Contains("|updatePanel|UpdatePanel1|", delta)
         Assert.Matches("id=""HiddenShowModal""[^>]*value=""true""", delta)
-        Dim text = Regex.Replace(Net.WebUtility.HtmlDecode(Regex.Replace(delta, "<[^>]+>", " ")), "\s+", " ")
+        Dim text = browser.Text()
         Assert.Contains("Tháng: " & Date.Today.Month & " Năm: " & Date.Today.Year & " Phòng: P2", text)
         Assert.Contains("Giá thuê phòng 3,000,000", text)
         Assert.Contains("(20 - 0) × 3,600 72,000", text)

@@ -33,10 +33,8 @@ Public Class SettingsTests
         Assert.Contains("Vui lòng nhập mật khẩu mới.", change("old1", ""))
         Assert.Contains("Đổi mật khẩu thành công.", change("old1", "new1"))
 
-        Dim signIn = Function(password As String) New Browser(site.BaseUrl).Open("/Login.aspx").Click("Button1", New Dictionary(Of String, String) From {
-            {"TextBox3", browser.UserName}, {"TextBox2", password}}).Path
-        Assert.EndsWith("/Login.aspx", signIn("old1"))
-        Assert.EndsWith("/Home.aspx", signIn("new1"))
+        Assert.EndsWith("/Login.aspx", site.SignIn(browser.UserName, "old1").Path)
+        Assert.EndsWith("/Home.aspx", site.SignIn(browser.UserName, "new1").Path)
     End Sub
 
     <Fact>

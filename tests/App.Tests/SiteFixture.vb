@@ -74,13 +74,22 @@ Public Class SiteFixture
         Return "u" & Threading.Interlocked.Increment(userCount) & Guid.NewGuid().ToString("N").Substring(0, 4)
     End Function
 
+    ''' <summary>Posts the registration form (the email is name@example.com unless given).</summary>
+    Public Function Register(name As String, password As String, Optional email As String = Nothing) As Browser
+        Return New Browser(BaseUrl).Open("/dangky.aspx").Click("Button1", New Dictionary(Of String, String) From {
+            {"TextBox1", name}, {"TextBox2", password}, {"TextBox3", If(email, name & "@example.com")}, {"TextBox4", "0900000000"}})
+    End Function
+
+    ''' <summary>Posts the sign-in form from a new browser.</summary>
+    Public Function SignIn(name As String, password As String) As Browser
+        Return New Browser(BaseUrl).Open("/Login.aspx").Click("Button1", New Dictionary(Of String, String) From {{"TextBox3", name}, {"TextBox2", password}})
+    End Function
+
     ''' <summary>Registers a new user and signs in: the browser is then on Home.aspx.</summary>
     Public Function SignedIn(Optional password As String = "pw123") As Browser
-        Dim browser As New Browser(BaseUrl)
         Dim name = NewUserName()
-        browser.Open("/dangky.aspx").Click("Button1", New Dictionary(Of String, String) From {
-            {"TextBox1", name}, {"TextBox2", password}, {"TextBox3", name & "@example.com"}, {"TextBox4", "0900000000"}})
-        browser.Click("Button1", New Dictionary(Of String, String) From {{"TextBox3", name}, {"TextBox2", password}})
+        Register(name, password)
+        Dim browser = SignIn(name, password)
         Assert.EndsWith("/Home.aspx", browser.Path)
         browser.UserName = name
         Return browser
